@@ -43,6 +43,14 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("solicitante")> _
+        Public ReadOnly Property Usuario() As String
+            Get
+                Return CType(Me("Usuario"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 
