@@ -517,6 +517,7 @@ Partial Public Class DocumentoAvituallamiento
     End Sub
 
     Private Sub BarraSuperior1_ApiAutoasignar_Click() Handles BarraSuperior1.ApiAutoasignar_Click
+        Call Autoasignar("", "")
     End Sub
 
     Private Sub BarraSuperior1_ApiCerrar_Click() Handles BarraSuperior1.ApiCerrar_Click

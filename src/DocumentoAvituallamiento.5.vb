@@ -76,7 +76,7 @@ Partial Public Class DocumentoAvituallamiento
         End Try
     End Sub
     Private Sub BarraSuperior1_ApiIncidencias_Click() Handles BarraSuperior1.ApiIncidencias_Click
-
+        Call MdlGeneralesEX.mdlGenerales.mostrarIncidencias(Me.gobjEJBDocumento)
     End Sub
     Private Sub buscarAgenteAduanal(ByVal pTipoManiobra As String)
         Dim resultado As New Collection

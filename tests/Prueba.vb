@@ -103,6 +103,18 @@ Public Module Prueba
         forma.Close()
     End Function
 
+    ''' <summary>Creates a request and approves it as the requester; answers its nid.</summary>
+    Public Function CrearAprobada() As String
+        CrearAprobada = CrearSolicitud()
+        Abrir("solicitante", CrearAprobada, "CREADO", "Aprobar").Close()
+    End Function
+
+    ''' <summary>The items of a ListView of a form, as "text|subitem1|...".</summary>
+    Public Function Renglones(ByVal contenedor As Control, ByVal nombre As String) As List(Of String)
+        Return (From item As ListViewItem In CType(contenedor.Controls.Find(nombre, True)(0), ListView).Items
+                Select String.Join("|", From s As ListViewItem.ListViewSubItem In item.SubItems Select s.Text)).ToList()
+    End Function
+
     Public Sub CerrarTodo()
         AlAbrirDialogo = Nothing
         For Each forma As Form In Application.OpenForms.Cast(Of Form).ToArray()
