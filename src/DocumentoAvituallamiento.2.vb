@@ -94,9 +94,9 @@ Partial Public Class DocumentoAvituallamiento
             End Select
 
         Catch ex As Exception
-            ' Any exception from the load or from the initial action ends up here. Only this fixed
-            ' message is shown, the exception details are not, and the form stays open.
-            MessageBox.Show("´Código(3):Problema al cargar el documento, Informe al administrador del sistema documento:")
+            ' Any exception from the load or from the initial action ends up here. The message names
+            ' the document and the exception, and the form stays open.
+            MessageBox.Show("´Código(3):Problema al cargar el documento, Informe al administrador del sistema documento:" & pObjDocumento & vbCrLf & ex.Message)
         End Try
 
     End Sub

@@ -9,8 +9,8 @@ Partial Public Class DocumentoAvituallamiento
     Implements MdlGeneralesEX.MFB
 
     ''' <summary>
-    ''' Header fields are copied only when blnInicializaBloqueEncabezado is True; any exception is
-    ''' swallowed, leaving later controls as they were.
+    ''' Header fields are copied only when blnInicializaBloqueEncabezado is True; an exception is
+    ''' shown, and later controls are left as they were.
     ''' </summary>
     Private Sub mostrarDatos(Optional ByVal blnInicializaBloqueEncabezado As Boolean = True)
 
@@ -62,7 +62,7 @@ Partial Public Class DocumentoAvituallamiento
 
             End Try
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -303,6 +303,7 @@ Partial Public Class DocumentoAvituallamiento
             Call habilitaBotonesPorEstado(gEstadoDocumentoActual, pTipoRolDocumento, gTipoDocumento, gobjEJBDocumento)
 
         Catch exc As Exception
+            Me.Cursor = Cursors.Default
             MessageBox.Show(exc.Message.ToString, "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         End Try
 
@@ -348,6 +349,7 @@ Partial Public Class DocumentoAvituallamiento
             End If
             Me.Cursor = Cursors.Default
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             MessageBox.Show(ex.Message.ToString, "Aviso", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
 
         End Try
@@ -441,6 +443,8 @@ Partial Public Class DocumentoAvituallamiento
             crDoc.SetDataSource(DS_Auxiliar1)
             Dim cont1 As Integer
             'vehiculos
+            ' Emptied first, so a second print of the same form does not list the vehicles twice.
+            DS_Auxiliar1.RelacionVehiculos.Clear()
             For cont1 = 0 To UcVehiculos1.Cuantos - 1
 
                 Placa = UcVehiculos1.Placa(cont1)
@@ -470,7 +474,7 @@ Partial Public Class DocumentoAvituallamiento
             crDoc.SetParameterValue("Viaje", txtViaje.Text)
             crDoc.SetParameterValue("Buque", txtBuque.Text)
             crDoc.SetParameterValue("Muelle", txtMuelle.Text)
-            crDoc.SetParameterValue("tipoTramite", cmbTipoMovimiento.Text)
+            crDoc.SetParameterValue("tipoTramite", cmbTipoMovimiento.Text.ToUpper())
 
             ' The id is passed wrapped in asterisks, e.g. nid 42 gives "*42*".
             crDoc.SetParameterValue("idDocumento", "*" & gobjEJBDocumento.nid & "*")

@@ -193,7 +193,7 @@ Partial Class DocumentoAvituallamiento
         Me.txtNewCosto.AutoSize = False
         Me.txtNewCosto.DisplayStyle = Infragistics.Win.EmbeddableElementDisplayStyle.Office2007
         Me.txtNewCosto.FormatProvider = New System.Globalization.CultureInfo("es-MX")
-        Me.txtNewCosto.FormatString = "format(ElValor)"
+        Me.txtNewCosto.FormatString = "#,##0.00"
         Me.txtNewCosto.Location = New System.Drawing.Point(601, 280)
         Me.txtNewCosto.MaskClipMode = Infragistics.Win.UltraWinMaskedEdit.MaskMode.Raw
         Me.txtNewCosto.MaskDisplayMode = Infragistics.Win.UltraWinMaskedEdit.MaskMode.Raw

@@ -90,6 +90,7 @@ Public Class PruebasDocumento
         Assert.Equal(Date.Today.AddDays(1), CDate(forma.fechaFin.Value))
         Assert.Equal(1, forma.gridRelacionEquipo.Rows.Count)
         Assert.Equal("CAJA", forma.gridRelacionEquipo.Rows(0).Cells("Embalaje").Text)
+        Assert.Equal("1,250.50", forma.gridRelacionEquipo.Rows(0).Cells("Costo").Text)
         Assert.Equal("VER-1234", forma.UcVehiculos1.Placa(0))
         Assert.Single(Renglones(forma.UcArchivos1, "lstArchivos"))
         Assert.False(forma.txtDescripcion.ReadOnly)
@@ -105,6 +106,7 @@ Public Class PruebasDocumento
         Dim guardado = Consultar(nid)
         Assert.Equal(enumEstadoDeDocumento.Aprobado, CType(guardado.estado_documento, enumEstadoDeDocumento))
         Assert.NotEqual("", guardado.firma)
+        Assert.Equal("CAJA", guardado.documentoAduanaMultiple(0).aduanaMultipleAvitualla(0).tipo_de_embalaje)
     End Sub
 
     <Fact>
@@ -134,8 +136,9 @@ Public Class PruebasDocumento
     <Fact>
     Public Sub Imprimir()
         Dim nid = CrearAprobada()
-        Abrir("solicitante", nid, "Aprobado", "Imprimir")
-        Dim visor = Application.OpenForms.OfType(Of FormaDeImpresion).Single().CrystalReportViewer1
+        Dim forma = Abrir("solicitante", nid, "Aprobado", "Imprimir")
+        Ejecutar(Sub() forma.BarraSuperior1.tlbarBtnImpresion.PerformClick())
+        Dim visor = Application.OpenForms.OfType(Of FormaDeImpresion).Last().CrystalReportViewer1
         Dim parametros = Renglones(visor, "lstParametros")
         Assert.Contains("codigoDocumentos|" & Consultar(nid).codigo_de_documento, parametros)
         Assert.Contains("Buque|MSC VERACRUZ", parametros)

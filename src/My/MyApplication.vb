@@ -18,14 +18,20 @@ Namespace My
             PAR_ValidaUsuario = WS_WSEDIV2ControlEJB.ValidaUsuario(usuario)
             PAR_DatosUsuario = WS_WSEDIV2ControlEJB.ConsultaUsuario(PAR_ValidaUsuario.nidusuario)
             Dim forma As New DocumentoAvituallamiento
+            ' Init runs on the form's Load, after the form's own Load handler has bound the unit
+            ' catalogue that the grid's unit names come from.
+            AddHandler forma.Load, Sub() Iniciar(forma, argumentos)
+            Return forma
+        End Function
+
+        Private Shared Sub Iniciar(ByVal forma As DocumentoAvituallamiento, ByVal argumentos() As String)
             If argumentos.Length = 0 Then
                 forma.Init(enumEstadoDeDocumento.Nuevo, enumTipoDocumentoPlaneacion.AvituallamientoIndustrial, PAR_ValidaUsuario.rol, 0, Nothing, enumAccionesDeDocumento.NuevoDocumento)
             Else
                 forma.Init([Enum].Parse(GetType(enumEstadoDeDocumento), argumentos(1), True), enumTipoDocumentoPlaneacion.AvituallamientoIndustrial, PAR_ValidaUsuario.rol, CInt(argumentos(0)), Nothing, _
                            [Enum].Parse(GetType(enumAccionesDeDocumento), If(argumentos.Length > 2, argumentos(2), "Reporte"), True))
             End If
-            Return forma
-        End Function
+        End Sub
 
     End Class
 

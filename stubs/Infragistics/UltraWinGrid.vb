@@ -171,11 +171,10 @@ Namespace Infragistics.Win.UltraWinGrid
             Me.c = c
             Value = v
         End Sub
-        ' The editor's text for the value (a drop-down's DisplayMember).
+        ' The editor's text for the value.
         Public ReadOnly Property Text As String
             Get
-                Dim e = TryCast(c?.EditorControl, UltraCombo)
-                Return If(e Is Nothing, Convert.ToString(Value), e.Texto(Value))
+                Return Mostrar(c?.EditorControl, Value)
             End Get
         End Property
     End Class
@@ -256,9 +255,12 @@ Namespace Infragistics.Win.UltraWinGrid
             ocupado = False
         End Sub
 
+        ' The current cell of a numeric column keeps its raw value, the one that is edited.
         Private Sub g_CellFormatting(s As Object, e As DataGridViewCellFormattingEventArgs) Handles g.CellFormatting
-            Dim c = TryCast(g.Columns(e.ColumnIndex).Tag, UltraCombo)
-            If c IsNot Nothing Then e.Value = c.Texto(e.Value) : e.FormattingApplied = True
+            Dim c = TryCast(g.Columns(e.ColumnIndex).Tag, Control)
+            If c Is Nothing OrElse TypeOf c Is UltraNumericEditor AndAlso g.CurrentCellAddress = New Point(e.ColumnIndex, e.RowIndex) Then Return
+            e.Value = Mostrar(c, e.Value)
+            e.FormattingApplied = True
         End Sub
 
         Private Sub g_EditingControlShowing(s As Object, e As DataGridViewEditingControlShowingEventArgs) Handles g.EditingControlShowing

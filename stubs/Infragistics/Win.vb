@@ -101,6 +101,15 @@ Namespace Infragistics.Win
             Return TypeDescriptor.GetProperties(o)(k).GetValue(o)
         End Function
 
+        ' The text an editor shows for a value: a drop-down's DisplayMember, a number in the numeric
+        ' editor's FormatString.
+        Friend Function Mostrar(editor As Control, v As Object) As String
+            If TypeOf editor Is UltraWinGrid.UltraCombo Then Return CType(editor, UltraWinGrid.UltraCombo).Texto(v)
+            Dim n = TryCast(editor, UltraWinEditors.UltraNumericEditor)
+            If n IsNot Nothing AndAlso n.FormatString <> "" AndAlso IsNumeric(v) Then Return CDec(v).ToString(n.FormatString, n.FormatProvider)
+            Return Convert.ToString(v)
+        End Function
+
         ' Loose equality: "1", 1 and 1D are the same value.
         Friend Function Igual(a As Object, b As Object) As Boolean
             If a Is Nothing OrElse b Is Nothing OrElse IsDBNull(a) OrElse IsDBNull(b) Then Return False
