@@ -17,19 +17,19 @@ Partial Public Class DocumentoAvituallamiento
     Public Sub obtenerDocumento(ByVal nid As Integer)
         Dim result As Collection
         Dim ClsValidaUsuario As New WSEDIV2ControlEJB.ClsValidaUsuario
-        Dim ClsCifrado As New WSEDIV2ControlEJB.ClsCifrado
+        Dim cifrado As New WSEDIV2ControlEJB.ClsCifrado
         Dim i As Integer
         Dim fila As Integer
         Dim dv As DataView
         Try
             ' Str puts a leading space before a non-negative number, so 42 is encrypted as " 42",
             ' not "42".
-            ClsCifrado.PCifrado = mdlGenerales.Encriptado(PAR_ControlMensajes.CifradoDocumentoPlaneacion, Str(nid))
+            cifrado.PCifrado = mdlGenerales.Encriptado(PAR_ControlMensajes.CifradoDocumentoPlaneacion, Str(nid))
             result = Nothing
             Dim ClsAduanaMultipleDocumento As New AduanaMultipleDocumento
             PAR_ClsValidaUsuario.nidempresa = PAR_ValidaUsuario.nidempresa
             PAR_ClsValidaUsuario.nidusuario = PAR_ValidaUsuario.nidusuario
-            gobjEJBDocumento = WS_WSEDIV2ControlEJB.DocumentoConsulta(nid, PAR_ClsValidaUsuario, ClsCifrado)
+            gobjEJBDocumento = WS_WSEDIV2ControlEJB.DocumentoConsulta(nid, PAR_ClsValidaUsuario, cifrado)
             fechaInicio.Value = gobjEJBDocumento.documentoAduanaMultiple(0).finicioOperacion
             fechaFin.Value = gobjEJBDocumento.documentoAduanaMultiple(0).ffinOperacion
             txtCodigo.Text = gobjEJBDocumento.codigo_de_documento
@@ -92,10 +92,10 @@ Partial Public Class DocumentoAvituallamiento
 
     End Sub
 
-    Private Sub documentoComputo_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        If obj IsNot Nothing Then
-            ' Late bound through obj, so a missing EjecutarConsulta member fails only at run time.
-            obj.EjecutarConsulta()
+    Private Sub DocumentoAvituallamiento_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        If objParent IsNot Nothing Then
+            ' Late bound through objParent, so a missing EjecutarConsulta member fails only at run time.
+            objParent.EjecutarConsulta()
         End If
     End Sub
 

@@ -110,7 +110,7 @@ Partial Public Class DocumentoAvituallamiento
         Dim i As Integer
         Dim nombreDeEmpresa As String = ""
         Dim respuestaDocumento As String = ""
-        Dim query As Integer
+        Dim numeroDeFilas As Integer
         Try
             Me.gobjEJBDocumento.nid = Me.gobjEJBDocumento.nid
             Me.gobjEJBDocumento.documentoAduanaMultiple(0).niddocumento = Me.gobjEJBDocumento.nid
@@ -154,11 +154,11 @@ Partial Public Class DocumentoAvituallamiento
 
             ''grid de avituallamiento
 
-            query = Me.gridRelacionEquipo.Rows.Count
+            numeroDeFilas = Me.gridRelacionEquipo.Rows.Count
             ' Rebuilds the supply list from scratch, one entry per grid row. No rows gives an
             ' empty array.
-            ReDim Me.gobjEJBDocumento.documentoAduanaMultiple(0).aduanaMultipleAvitualla(query - 1)
-            For i1 As Integer = 0 To query - 1
+            ReDim Me.gobjEJBDocumento.documentoAduanaMultiple(0).aduanaMultipleAvitualla(numeroDeFilas - 1)
+            For i1 As Integer = 0 To numeroDeFilas - 1
                 Me.gobjEJBDocumento.documentoAduanaMultiple(0).aduanaMultipleAvitualla(i1) = New ClsAduanaMultipleAvitualla
                 Me.gobjEJBDocumento.documentoAduanaMultiple(0).aduanaMultipleAvitualla(i1).descripcion = Me.gridRelacionEquipo.Rows(i1).Cells("Descripcion").Value.ToString
                 Me.gobjEJBDocumento.documentoAduanaMultiple(0).aduanaMultipleAvitualla(i1).cantidad = Me.gridRelacionEquipo.Rows(i1).Cells("Cantidad").Value.ToString
@@ -238,7 +238,7 @@ Partial Public Class DocumentoAvituallamiento
     Private Function CrearDocumento() As Boolean
         Dim resultado As Boolean
         Dim nombreDeEmpresa As String = ""
-        Dim query As Integer
+        Dim numeroDeFilas As Integer
         Dim Ocontador As Integer
         CrearDocumento = False
         Ocontador = 0
@@ -304,9 +304,9 @@ Partial Public Class DocumentoAvituallamiento
 
                 ''grid de avituallamiento
 
-                query = Me.gridRelacionEquipo.Rows.Count
-                ReDim Me.gobjEJBDocumento.documentoAduanaMultiple(0).aduanaMultipleAvitualla(query - 1)
-                For I As Integer = 0 To query - 1
+                numeroDeFilas = Me.gridRelacionEquipo.Rows.Count
+                ReDim Me.gobjEJBDocumento.documentoAduanaMultiple(0).aduanaMultipleAvitualla(numeroDeFilas - 1)
+                For I As Integer = 0 To numeroDeFilas - 1
                     Me.gobjEJBDocumento.documentoAduanaMultiple(0).aduanaMultipleAvitualla(I) = New ClsAduanaMultipleAvitualla
                     Me.gobjEJBDocumento.documentoAduanaMultiple(0).aduanaMultipleAvitualla(I).descripcion = Me.gridRelacionEquipo.Rows(I).Cells("Descripcion").Value.ToString
                     Me.gobjEJBDocumento.documentoAduanaMultiple(0).aduanaMultipleAvitualla(I).cantidad = Me.gridRelacionEquipo.Rows(I).Cells("Cantidad").Value.ToString

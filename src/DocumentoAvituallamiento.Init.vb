@@ -22,7 +22,7 @@ Partial Public Class DocumentoAvituallamiento
         MdlGeneralesEX.Mod_valmelix.PAR_ControlMensajes = New MdlGeneralesEX.clControlMensajes
         MdlGeneralesEX.Mod_valmelix.PAR_ControlMensajes = MdlGeneralesEX.Mod_valmelix.PAR_ControlMensajes.ActualizaControlMensajes
         ' Set before the Try block, so the parent reference is kept even if loading fails.
-        obj = pParent
+        objParent = pParent
         Me.Text = "Solicitud de Avituallamiento"
         Try
 

@@ -75,7 +75,7 @@ Partial Public Class DocumentoAvituallamiento
     Friend WithEvents cmbUnidades As Infragistics.Win.UltraWinGrid.UltraCombo
     Friend WithEvents UNIDADESBinding As System.Windows.Forms.BindingSource
 
-    Dim obj As New Object
+    Dim objParent As New Object
     Dim tipoEquipo As Integer
     Dim tipoMaterial As Integer
     Dim tipoHerramienta As Integer
