@@ -254,7 +254,6 @@ Partial Public Class DocumentoAvituallamiento
     ''' current state.
     ''' </summary>
     Public Sub Aprobar()
-        Dim blnSeguro As Boolean
         Dim msje As String = ""
         Me.Cursor = Cursors.WaitCursor
 
@@ -314,7 +313,6 @@ Partial Public Class DocumentoAvituallamiento
     ''' </summary>
     Private Sub Guardar()
         Dim msje As String = ""
-        Dim blnSeguro As Boolean
         Try
             Me.Cursor = Cursors.WaitCursor
             If validaDatos() Then
@@ -431,9 +429,6 @@ Partial Public Class DocumentoAvituallamiento
             Dim Placa As String
             Dim Toneladas As Integer
 
-            Dim objs As DS_Auxiliar
-            objs = New DS_Auxiliar
-
             crDoc.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperLetter
             crDoc.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Portrait
             PAR_DIRECTORIOROOT = Application.StartupPath
@@ -498,7 +493,6 @@ Partial Public Class DocumentoAvituallamiento
     ''' </summary>
     Public Sub Rechazar()
 
-        Dim blnSeguro As Boolean
         If actualizacionDeDocumento() = True Then
             RechazarDocumento()
             If gEstadoDocumentoActual = enumEstadoDeDocumento.Nuevo Then

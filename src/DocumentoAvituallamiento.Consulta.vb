@@ -15,18 +15,13 @@ Partial Public Class DocumentoAvituallamiento
     ''' throws here and is reported by the Catch below.
     ''' </summary>
     Public Sub obtenerDocumento(ByVal nid As Integer)
-        Dim result As Collection
-        Dim ClsValidaUsuario As New WSEDIV2ControlEJB.ClsValidaUsuario
         Dim cifrado As New WSEDIV2ControlEJB.ClsCifrado
         Dim i As Integer
         Dim fila As Integer
-        Dim dv As DataView
         Try
             ' Str puts a leading space before a non-negative number, so 42 is encrypted as " 42",
             ' not "42".
             cifrado.PCifrado = mdlGenerales.Encriptado(PAR_ControlMensajes.CifradoDocumentoPlaneacion, Str(nid))
-            result = Nothing
-            Dim ClsAduanaMultipleDocumento As New AduanaMultipleDocumento
             PAR_ClsValidaUsuario.nidempresa = PAR_ValidaUsuario.nidempresa
             PAR_ClsValidaUsuario.nidusuario = PAR_ValidaUsuario.nidusuario
             gobjEJBDocumento = WS_WSEDIV2ControlEJB.DocumentoConsulta(nid, PAR_ClsValidaUsuario, cifrado)
@@ -79,7 +74,7 @@ Partial Public Class DocumentoAvituallamiento
         Call MdlGeneralesEX.mdlGenerales.mostrarIncidencias(Me.gobjEJBDocumento)
     End Sub
     Private Sub buscarAgenteAduanal(ByVal pTipoManiobra As String)
-        Dim resultado As New Collection
+        Dim resultado As Collection
 
         resultado = mdlGenerales.busquedaEnCatalogo("AGENTE_ADUANAL", "DS", "", "", "CATALOGOS", "", "", Nothing, True, Nothing)
     End Sub
@@ -105,7 +100,6 @@ Partial Public Class DocumentoAvituallamiento
 
     Private Sub btnBuscaBuque_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBuscaBuque.Click
         Dim resultado As Collection
-        resultado = New Collection
 
         ' Collection is 1-based: item 1 is read as the vessel id and item 2 as its name.
         resultado = busquedaEnCatalogo("BUQUES", "DS", "", "", "CATALOGOS", "", "", Nothing, True, Nothing)
@@ -121,7 +115,6 @@ Partial Public Class DocumentoAvituallamiento
     End Sub
     Private Sub buscarViajesPorBuque()
         Dim resultado As Collection
-        resultado = New Collection
 
         ' Filtered by the selected vessel id and PAR_DatosUsuario.sip_naviera. Items 1, 10 and 11
         ' below depend on the column order of this catalog result.

@@ -106,10 +106,7 @@ Partial Public Class DocumentoAvituallamiento
     ''' created in CrearDocumento or loaded by obtenerDocumento.
     ''' </summary>
     Private Function actualizacionDeDocumento() As Boolean Implements MFB.actualizacionDeDocumento
-        Dim resultado As Boolean = False
         Dim i As Integer
-        Dim nombreDeEmpresa As String = ""
-        Dim respuestaDocumento As String = ""
         Dim numeroDeFilas As Integer
         Try
             Me.gobjEJBDocumento.nid = Me.gobjEJBDocumento.nid
@@ -237,7 +234,6 @@ Partial Public Class DocumentoAvituallamiento
     ''' </summary>
     Private Function CrearDocumento() As Boolean
         Dim resultado As Boolean
-        Dim nombreDeEmpresa As String = ""
         Dim numeroDeFilas As Integer
         Dim Ocontador As Integer
         CrearDocumento = False

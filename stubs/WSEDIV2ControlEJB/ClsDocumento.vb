@@ -113,8 +113,4 @@ Namespace MdlGeneralesEX.WSEDIV2ControlEJB
         Public CifradoDocumentoPlaneacion As String = ""
     End Class
 
-    ''' <summary>The wrapper of the AduanaMultipleDocumento operation; the program only declares one.</summary>
-    Public Class AduanaMultipleDocumento
-    End Class
-
 End Namespace
