@@ -177,7 +177,7 @@ Partial Public Class DocumentoAvituallamiento
             ' Printing is decided only outside Nuevo and CREADO, and only for the requester role
             ' or a TerminadoExitoso document; otherwise the button keeps whatever state it already
             ' had.
-            If (gEstadoDocumentoActual <> enumEstadoDeDocumento.Nuevo) And (gEstadoDocumentoActual <> enumEstadoDeDocumento.CREADO) And (gEstadoDocumentoActual <> enumEstadoDeDocumento.CREADO) Then
+            If (gEstadoDocumentoActual <> enumEstadoDeDocumento.Nuevo) And (gEstadoDocumentoActual <> enumEstadoDeDocumento.CREADO) Then
                 If (pTipoRolDocumento = enumRolDocumento.Solicitante) Or (gEstadoDocumentoActual = enumEstadoDeDocumento.TerminadoExitoso) Then
 
                     ' Both sides are cut to their date part, so printing stays allowed through the
@@ -469,7 +469,6 @@ Partial Public Class DocumentoAvituallamiento
             crDoc.SetParameterValue("Viaje", txtViaje.Text)
             crDoc.SetParameterValue("Buque", txtBuque.Text)
             crDoc.SetParameterValue("Muelle", txtMuelle.Text)
-            crDoc.SetParameterValue("tipoTramite", cmbTipoMovimiento.Text.ToUpper())
 
             ' The id is passed wrapped in asterisks, e.g. nid 42 gives "*42*".
             crDoc.SetParameterValue("idDocumento", "*" & gobjEJBDocumento.nid & "*")

@@ -29,7 +29,6 @@ Partial Public Class DocumentoAvituallamiento
             fechaFin.Value = gobjEJBDocumento.documentoAduanaMultiple(0).ffinOperacion
             txtCodigo.Text = gobjEJBDocumento.codigo_de_documento
             dtpFechaDeCreacion.Value = gobjEJBDocumento.fechacreacion
-            Dim estado As enumEstadoDeDocumento = gobjEJBDocumento.estado_documento
             txtEstado.Text = gobjEJBDocumento.descripcion_estado_documento
             ' Joined with single spaces, so an empty surname still leaves its separating space in
             ' the text.
@@ -56,11 +55,6 @@ Partial Public Class DocumentoAvituallamiento
             ' Marks the loaded rows as unchanged so they are not seen as pending inserts.
             DS_Auxiliar1.AcceptChanges()
             RelacionEquipoBindingSource.DataSource = DS_Auxiliar1.RelacionHerramientas
-            txtReferenciaAduana.Text = gobjEJBDocumento.documentoAduanaMultiple(0).referenciaAduana
-            txtobservacionessupervisor.Text = gobjEJBDocumento.documentoAduanaMultiple(0).observacionessupervisor
-
-            txtCodigo.Text = gobjEJBDocumento.codigo_de_documento
-
 
             ' Vehicles and files are added last, so a failure earlier in the Try leaves them as
             ' they were.

@@ -109,8 +109,6 @@ Partial Public Class DocumentoAvituallamiento
         Dim i As Integer
         Dim numeroDeFilas As Integer
         Try
-            Me.gobjEJBDocumento.nid = Me.gobjEJBDocumento.nid
-            Me.gobjEJBDocumento.documentoAduanaMultiple(0).niddocumento = Me.gobjEJBDocumento.nid
             Me.gobjEJBDocumento.documentoAduanaMultiple(0).niddocumento = Me.gobjEJBDocumento.nid
             ' Set to the same value CrearDocumento uses, so create and update send the same
             ' destination.
