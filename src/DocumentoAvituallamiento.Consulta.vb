@@ -49,7 +49,7 @@ Partial Public Class DocumentoAvituallamiento
             DS_Auxiliar1.Tables("RelacionAvituallamiento").Clear()
             For fila = 0 To i - 1
 
-                DS_Auxiliar1.RelacionAvituallamiento.AddRelacionAvituallamientoRow(gobjEJBDocumento.documentoAduanaMultiple(0).aduanaMultipleAvitualla(fila).descripcion.ToString, gobjEJBDocumento.documentoAduanaMultiple(0).aduanaMultipleAvitualla(fila).cantidad.ToString, gobjEJBDocumento.documentoAduanaMultiple(0).aduanaMultipleAvitualla(fila).nidembalaje.ToString, gobjEJBDocumento.documentoAduanaMultiple(0).aduanaMultipleAvitualla(fila).costo_de_producto.ToString, gobjEJBDocumento.documentoAduanaMultiple(0).aduanaMultipleAvitualla(fila).tipo_de_embalaje.ToString)
+                DS_Auxiliar1.RelacionAvituallamiento.AddRelacionAvituallamientoRow(gobjEJBDocumento.documentoAduanaMultiple(0).aduanaMultipleAvitualla(fila).descripcion, gobjEJBDocumento.documentoAduanaMultiple(0).aduanaMultipleAvitualla(fila).cantidad, gobjEJBDocumento.documentoAduanaMultiple(0).aduanaMultipleAvitualla(fila).nidembalaje, gobjEJBDocumento.documentoAduanaMultiple(0).aduanaMultipleAvitualla(fila).costo_de_producto, gobjEJBDocumento.documentoAduanaMultiple(0).aduanaMultipleAvitualla(fila).tipo_de_embalaje)
 
             Next
             ' Marks the loaded rows as unchanged so they are not seen as pending inserts.

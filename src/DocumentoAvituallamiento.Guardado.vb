@@ -160,7 +160,7 @@ Partial Public Class DocumentoAvituallamiento
                 Me.gobjEJBDocumento.documentoAduanaMultiple(0).aduanaMultipleAvitualla(i1).nidembalaje = Me.gridRelacionEquipo.Rows(i1).Cells("Embalaje").Value.ToString
                 ' Value holds the stored packaging key and Text the label shown in the cell, so
                 ' both the id and its name are sent.
-                Me.gobjEJBDocumento.documentoAduanaMultiple(0).aduanaMultipleAvitualla(i1).tipo_de_embalaje = Me.gridRelacionEquipo.Rows(i1).Cells("Embalaje").Text.ToString
+                Me.gobjEJBDocumento.documentoAduanaMultiple(0).aduanaMultipleAvitualla(i1).tipo_de_embalaje = Me.gridRelacionEquipo.Rows(i1).Cells("Embalaje").Text
                 Me.gobjEJBDocumento.documentoAduanaMultiple(0).aduanaMultipleAvitualla(i1).costo_de_producto = Me.gridRelacionEquipo.Rows(i1).Cells("Costo").Value.ToString
                 ' Each supply row also carries the voyage and ship name from the header.
                 Me.gobjEJBDocumento.documentoAduanaMultiple(0).aduanaMultipleAvitualla(i1).nidviaje = Me.txtViaje.Text
@@ -305,7 +305,7 @@ Partial Public Class DocumentoAvituallamiento
                     Me.gobjEJBDocumento.documentoAduanaMultiple(0).aduanaMultipleAvitualla(I).descripcion = Me.gridRelacionEquipo.Rows(I).Cells("Descripcion").Value.ToString
                     Me.gobjEJBDocumento.documentoAduanaMultiple(0).aduanaMultipleAvitualla(I).cantidad = Me.gridRelacionEquipo.Rows(I).Cells("Cantidad").Value.ToString
                     Me.gobjEJBDocumento.documentoAduanaMultiple(0).aduanaMultipleAvitualla(I).nidembalaje = Me.gridRelacionEquipo.Rows(I).Cells("Embalaje").Value.ToString
-                    Me.gobjEJBDocumento.documentoAduanaMultiple(0).aduanaMultipleAvitualla(I).tipo_de_embalaje = Me.gridRelacionEquipo.Rows(I).Cells("Embalaje").Text.ToString
+                    Me.gobjEJBDocumento.documentoAduanaMultiple(0).aduanaMultipleAvitualla(I).tipo_de_embalaje = Me.gridRelacionEquipo.Rows(I).Cells("Embalaje").Text
                     Me.gobjEJBDocumento.documentoAduanaMultiple(0).aduanaMultipleAvitualla(I).costo_de_producto = Me.gridRelacionEquipo.Rows(I).Cells("Costo").Value.ToString
                     Me.gobjEJBDocumento.documentoAduanaMultiple(0).aduanaMultipleAvitualla(I).nidviaje = Me.txtViaje.Text
                     Me.gobjEJBDocumento.documentoAduanaMultiple(0).aduanaMultipleAvitualla(I).nombre_de_buque = Me.txtBuque.Text
@@ -321,7 +321,7 @@ Partial Public Class DocumentoAvituallamiento
                 Dim validaUsuario As New ClsValidaUsuario
                 validaUsuario.nidusuario = PAR_ValidaUsuario.nidusuario
                 validaUsuario.nidempresa = PAR_ValidaUsuario.nidempresa
-                documento2Texto = gobjEJBDocumento.nid.ToString
+                documento2Texto = gobjEJBDocumento.nid
                 cifrado.PCifrado = mdlGenerales.Encriptado(PAR_ControlMensajes.CifradoDocumento, documento2Texto)
                 ' Copies the session ids into PAR_ClsValidaUsuario. This object is what the insert
                 ' sends, and what the company check in actualizacionDeDocumento later compares
