@@ -3,7 +3,7 @@ Imports MdlGeneralesEX
 Imports MdlGeneralesEX.mdlGenerales
 Imports MdlGeneralesEX.Mod_valmelix
 
-''' <summary>One test a job of the form DocumentoAvituallamiento, from the program's start.</summary>
+''' <summary>One test for each action of the form DocumentoAvituallamiento, from the program's start.</summary>
 <Collection("Formas")>
 Public Class PruebasDocumento
     Implements IDisposable

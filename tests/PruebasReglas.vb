@@ -2,7 +2,7 @@ Imports Xunit
 Imports MdlGeneralesEX
 Imports MdlGeneralesEX.Mod_valmelix
 
-''' <summary>The rules, branches and error paths that the jobs rest on.</summary>
+''' <summary>The rules, branches and error paths that the form's actions rest on.</summary>
 <Collection("Formas")>
 Public Class PruebasReglas
     Implements IDisposable
