@@ -27,6 +27,7 @@ Public Class PruebasDocumento
         Assert.Equal(Date.Today, CDate(forma.fechaInicio.Value))
         Assert.Equal(Date.Today, forma.fechaFin.MinDate)
         Assert.True(forma.DS_Auxiliar1.TIPO_UNIDADES.Rows.Count > 0)
+        Assert.Equal(0, CType(forma.gridRelacionEquipo.Controls(0), DataGridView).NewRowIndex)
         Abrir("api")
         Assert.Contains("El Documento no debe ser creado por miembros de API", Mensajes)
     End Sub

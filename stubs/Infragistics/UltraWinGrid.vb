@@ -214,6 +214,8 @@ Namespace Infragistics.Win.UltraWinGrid
         Friend Sub Aplicar()
             Dim o = DisplayLayout.Override
             g.ReadOnly = o.AllowUpdate = DefaultableBoolean.False
+            ' Mono brings the add row back later only if no cell stood in it when it was taken away.
+            If g.ReadOnly OrElse o.AllowAddNew <> AllowAddNew.TemplateOnBottom Then g.CurrentCell = Nothing
             g.AllowUserToAddRows = Not g.ReadOnly AndAlso o.AllowAddNew = AllowAddNew.TemplateOnBottom
             g.AllowUserToDeleteRows = Not g.ReadOnly AndAlso o.AllowDelete <> DefaultableBoolean.False
         End Sub
