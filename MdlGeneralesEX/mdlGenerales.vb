@@ -1,6 +1,7 @@
 Imports System.IO
 Imports System.Text
 Imports System.Security.Cryptography
+Imports Infragistics.Win.UltraWinGrid
 Imports MdlGeneralesEX.WSEDIV2ControlEJB
 
 ''' <summary>Enumeraciones y rutinas generales de los formularios de documento.</summary>
@@ -63,6 +64,11 @@ Public Module mdlGenerales
                 CType(c, ucVehiculos).AgregarVehiculos(Nothing)
             ElseIf TypeOf c Is ucArchivos Then
                 CType(c, ucArchivos).agregarArchivos(Nothing)
+            ElseIf TypeOf c Is UltraGrid Then
+                ' Las filas de la rejilla están en su tabla del DataSet: se vacía la tabla.
+                With CType(c, UltraGrid)
+                    CType(.DataSource, DataSet).Tables(.DataMember).Clear()
+                End With
             ElseIf Not (TypeOf c Is DateTimePicker OrElse TypeOf c Is UpDownBase OrElse TypeOf c Is DataGridView) Then
                 limpiarControles(c)
             End If

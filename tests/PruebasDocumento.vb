@@ -62,6 +62,9 @@ Public Class PruebasDocumento
         Assert.Equal("CAJA", forma.gridRelacionEquipo.Rows(0).Cells("nombreEmbalaje").Value)
         Assert.Equal("KENWORTH", forma.UcVehiculos1.Marca(0))
         Assert.Single(Renglones(forma.UcArchivos1, "lstArchivos"))
+        Ejecutar(Sub() forma.BarraSuperior1.tlbarBtnNuevo.PerformClick())
+        Assert.Empty(forma.gridRelacionEquipo.Rows)
+        Assert.Equal(0, CType(forma.gridRelacionEquipo.Controls(0), DataGridView).NewRowIndex)
     End Sub
 
     <Fact>
